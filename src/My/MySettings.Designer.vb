@@ -39,4 +39,13 @@ Namespace My
             End Get
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+        Friend ReadOnly Property Settings() As Global.PeldeNo.My.MySettings
+            Get
+                Return Global.PeldeNo.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
