@@ -1,0 +1,17 @@
+' Stand-in for the grass data server (http://grass-data.example): answers GET /static/data.csv with
+' its latest data file, starting from data.csv beside it. It listens on http://*:PORT/ (PORT is its
+' argument); the program reaches it with http_proxy=http://127.0.0.1:PORT.
+Module Server
+    Sub Main(args As String())
+        Dim latest = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data.csv"))
+        Dim listener As New Net.HttpListener()
+        listener.Prefixes.Add("http://*:" & args(0) & "/")
+        listener.Start()
+        Do
+            Dim context = listener.GetContext()
+            Dim body = Text.Encoding.UTF8.GetBytes(latest)
+            context.Response.OutputStream.Write(body, 0, body.Length)
+            context.Response.Close()
+        Loop
+    End Sub
+End Module
