@@ -1,6 +1,7 @@
 ' The tests share the Documents folder and the server stand-in: they stay in this one class, which xunit runs one test at a time.
 Public Class PeldeNoTests
     Private ReadOnly Documents As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+    Private ReadOnly SavedFile As String = Documents & "/PeldeNos/Grass/data.csv"
 
     ' Each test starts on a new home folder of its own (tests/bin/home, set in the project file), with no PeldeNos folder.
     Sub New()
@@ -8,12 +9,26 @@ Public Class PeldeNoTests
         IO.Directory.CreateDirectory(Documents)
     End Sub
 
-    Private Sub Click(button As String)
-        Dim form As New Form1()
+    ' Shows Form1 and clicks a button; a timer closes the message box that the click shows. Returns its caption and text.
+    Private Function Click(button As String) As String
+        Dim form As New Form1(), message As String = Nothing
+        Dim timer As New Timer() With {.Interval = 500}
+        AddHandler timer.Tick,
+            Sub()
+                For Each box In Application.OpenForms.Cast(Of Form)().ToArray()
+                    If box IsNot form Then
+                        message = box.Text & ": " & box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
+                        box.Close()
+                    End If
+                Next
+            End Sub
         form.Show()
+        timer.Start()
         CType(form.Controls(button), Button).PerformClick()
+        timer.Dispose()
         form.Close()
-    End Sub
+        Return message
+    End Function
 
     <Fact>
     Sub ProgramStartsWithItsWindow()
@@ -27,6 +42,20 @@ Public Class PeldeNoTests
     Sub OpenLatestFileSavesTheServedData()
         Dim served = New Net.WebClient().DownloadString("http://grass-data.example/static/data.csv")
         Click("Button1")
-        Assert.Equal(served, IO.File.ReadAllText(Documents & "/PeldeNos/Grass/data.csv"))
+        Assert.Equal(served, IO.File.ReadAllText(SavedFile))
+    End Sub
+
+    <Fact>
+    Sub UploadSavedFileSendsItBackForOpenLatestFile()
+        IO.Directory.CreateDirectory(Documents & "/PeldeNos/Grass")
+        IO.File.WriteAllText(SavedFile, "Date,Field,Height (mm)" & vbLf & "15/06/2026,North,48" & vbLf & "15/06/2026,South,44" & vbLf)
+        Assert.Equal("Upload: Uploading was successful!", Click("Button2"))
+        Click("Button1")
+        Assert.Equal("Date,Field,Height (mm)" & vbLf & "15-06-2026,North,48" & vbLf & "15-06-2026,South,44" & vbLf, IO.File.ReadAllText(SavedFile))
+    End Sub
+
+    <Fact>
+    Sub UploadSavedFileWithoutSavedFileAsksToCloseIt()
+        Assert.Equal(": Please close all open versions of the file before trying to upload to the main server.", Click("Button2"))
     End Sub
 End Class
