@@ -5,6 +5,7 @@ Public Class PeldeNoTests
 
     ' Each test starts on a new home folder of its own (tests/bin/home, set in the project file), with no PeldeNos folder.
     Sub New()
+        Assert.EndsWith("/tests/bin/home", Documents)
         If IO.Directory.Exists(Documents) Then IO.Directory.Delete(Documents, True)
         IO.Directory.CreateDirectory(Documents)
     End Sub
