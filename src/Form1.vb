@@ -24,7 +24,7 @@ Public Class Form1
 
             End While
             sr.Close()
-            Dim URL As New Uri("http://grass-data.example/uploads/grass/" & contents.Replace("/", "-"))
+            Dim URL As New Uri("http://grass-data.example/uploads/grass/" & Uri.EscapeDataString(contents.Replace("/", "-")))
             Dim Request As HttpWebRequest = WebRequest.Create(URL)
             Request.Method = "GET"
             Try

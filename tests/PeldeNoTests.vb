@@ -49,10 +49,10 @@ Public Class PeldeNoTests
     <Fact>
     Sub UploadSavedFileSendsItBackForOpenLatestFile()
         IO.Directory.CreateDirectory(Documents & "/PeldeNos/Grass")
-        IO.File.WriteAllText(SavedFile, "Date,Field,Height (mm)" & vbLf & "15/06/2026,North,48" & vbLf & "15/06/2026,South,44" & vbLf)
+        IO.File.WriteAllText(SavedFile, "Date,Field #,Height (mm)" & vbLf & "15/06/2026,North?,48" & vbLf & "15/06/2026,South,44" & vbLf)
         Assert.Equal("Upload: Uploading was successful!", Click("Button2"))
         Click("Button1")
-        Assert.Equal("Date,Field,Height (mm)" & vbLf & "15-06-2026,North,48" & vbLf & "15-06-2026,South,44" & vbLf, IO.File.ReadAllText(SavedFile))
+        Assert.Equal("Date,Field #,Height (mm)" & vbLf & "15-06-2026,North?,48" & vbLf & "15-06-2026,South,44" & vbLf, IO.File.ReadAllText(SavedFile))
     End Sub
 
     <Fact>
