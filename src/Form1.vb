@@ -9,7 +9,12 @@ Public Class Form1
 
         End Try
 
-        My.Computer.Network.DownloadFile("http://grass-data.example/static/data.csv", My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PeldeNos\Grass\data.csv")
+        Try
+            My.Computer.Network.DownloadFile("http://grass-data.example/static/data.csv", My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PeldeNos\Grass\data.csv")
+        Catch ex As Exception
+            MessageBox.Show("Downloading failed: " & ex.Message, "Download")
+            Return
+        End Try
         Process.Start("excel.exe", My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PeldeNos\Grass\data.csv")
     End Sub
 
@@ -33,7 +38,8 @@ Public Class Form1
                 Dim ResponsString As String = Sr1.ReadToEnd()
                 WebResponse.Close()
             Catch ex As Exception
-
+                MessageBox.Show("Uploading failed: " & ex.Message, "Upload")
+                Return
             End Try
         Catch ex As Exception
             MessageBox.Show("Please close all open versions of the file before trying to upload to the main server.")

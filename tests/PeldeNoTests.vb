@@ -56,6 +56,20 @@ Public Class PeldeNoTests
     End Sub
 
     <Fact>
+    Sub UploadAndOpenTellWhenTheServerCannotBeReached()
+        IO.Directory.CreateDirectory(Documents & "/PeldeNos/Grass")
+        IO.File.WriteAllText(SavedFile, "Date,Field,Height (mm)" & vbLf)
+        Dim proxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
+        Try
+            Assert.StartsWith("Upload: Uploading failed", Click("Button2"))
+            Assert.StartsWith("Download: Downloading failed", Click("Button1"))
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+    End Sub
+
+    <Fact>
     Sub UploadSavedFileWithoutSavedFileAsksToCloseIt()
         Assert.Equal(": Please close all open versions of the file before trying to upload to the main server.", Click("Button2"))
     End Sub
