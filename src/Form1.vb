@@ -15,7 +15,7 @@ Public Class Form1
             MessageBox.Show("Downloading failed: " & ex.Message, "Download")
             Return
         End Try
-        Process.Start("excel.exe", My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PeldeNos\Grass\data.csv")
+        Process.Start("excel.exe", """" & My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PeldeNos\Grass\data.csv""")
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click

@@ -3,9 +3,9 @@ Public Class PeldeNoTests
     Private ReadOnly Documents As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
     Private ReadOnly SavedFile As String = Documents & "/PeldeNos/Grass/data.csv"
 
-    ' Each test starts on a new home folder of its own (tests/bin/home, set in the project file), with no PeldeNos folder.
+    ' Each test starts on a new home folder of its own (tests/bin/user home, set in the project file), with no PeldeNos folder.
     Sub New()
-        Assert.EndsWith("/tests/bin/home", Documents)
+        Assert.EndsWith("/tests/bin/user home", Documents)
         If IO.Directory.Exists(Documents) Then IO.Directory.Delete(Documents, True)
         IO.Directory.CreateDirectory(Documents)
     End Sub
@@ -44,6 +44,12 @@ Public Class PeldeNoTests
         Dim served = New Net.WebClient().DownloadString("http://grass-data.example/static/data.csv")
         Click("Button1")
         Assert.Equal(served, IO.File.ReadAllText(SavedFile))
+        Dim excelLog = Documents & "/excel.log"
+        For wait = 1 To 50
+            If IO.File.Exists(excelLog) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal("opens " & Documents & "\PeldeNos\Grass\data.csv" & vbLf, IO.File.ReadAllText(excelLog))
     End Sub
 
     <Fact>

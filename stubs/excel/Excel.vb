@@ -1,6 +1,8 @@
-' Stand-in for Microsoft Excel (excel.exe): reports the workbook that it was asked to open.
+' Stand-in for Microsoft Excel (excel.exe): reports each workbook that it is asked to open in excel.log in the user's home folder.
 Module Excel
     Sub Main(args As String())
-        Console.WriteLine("excel.exe opens " & String.Join(" ", args))
+        For Each workbook In args
+            IO.File.AppendAllText(Environment.GetEnvironmentVariable("HOME") & "/excel.log", "opens " & workbook & vbLf)
+        Next
     End Sub
 End Module
