@@ -6,7 +6,10 @@ Public Class Form1
         Try
             My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PeldeNos\Grass\data.csv")
         Catch ex As Exception
-
+            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PeldeNos\Grass\data.csv") Then
+                MessageBox.Show("Please close all open versions of the file before opening the latest file.")
+                Return
+            End If
         End Try
 
         Try
