@@ -25,7 +25,7 @@ Public Class Form1
         Try
             Dim filterpath As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\PeldeNos\Grass\data.csv"
             Dim sr As New System.IO.StreamReader(filterpath)
-            Dim contents As String
+            Dim contents As String = ""
             While sr.Peek() <> -1
 
                 contents += sr.ReadLine() & "NEWLINE"
