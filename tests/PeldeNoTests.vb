@@ -3,11 +3,13 @@ Public Class PeldeNoTests
     Private ReadOnly Documents As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
     Private ReadOnly SavedFile As String = Documents & "/PeldeNos/Grass/data.csv"
 
-    ' Each test starts on a new home folder of its own (tests/bin/user home, set in the project file), with no PeldeNos folder.
+    ' Each test starts in the tests' own home folder (tests/bin/user home, set in the project file), with no PeldeNos
+    ' folder and no excel.log. The rest stays: the Excel stand-in of a test before may still be writing there.
     Sub New()
         Assert.EndsWith("/tests/bin/user home", Documents)
-        If IO.Directory.Exists(Documents) Then IO.Directory.Delete(Documents, True)
-        IO.Directory.CreateDirectory(Documents)
+        IO.Directory.CreateDirectory(Documents & "/PeldeNos")
+        IO.Directory.Delete(Documents & "/PeldeNos", True)
+        IO.File.Delete(Documents & "/excel.log")
     End Sub
 
     ' Shows Form1 and clicks a button; a timer closes the message box that the click shows. Returns its caption and text.
@@ -49,7 +51,7 @@ Public Class PeldeNoTests
             If IO.File.Exists(excelLog) Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Assert.Equal("opens " & Documents & "\PeldeNos\Grass\data.csv" & vbLf, IO.File.ReadAllText(excelLog))
+        Assert.Equal(Documents & "\PeldeNos\Grass\data.csv" & vbLf, IO.File.ReadAllText(excelLog))
     End Sub
 
     <Fact>

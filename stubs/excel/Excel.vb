@@ -1,8 +1,6 @@
-' Stand-in for Microsoft Excel (excel.exe): reports each workbook that it is asked to open in excel.log in the user's home folder.
+' Stand-in for Microsoft Excel (excel.exe): writes the workbooks that it is asked to open, a line each, to excel.log in the user's home folder.
 Module Excel
     Sub Main(args As String())
-        For Each workbook In args
-            IO.File.AppendAllText(Environment.GetEnvironmentVariable("HOME") & "/excel.log", "opens " & workbook & vbLf)
-        Next
+        IO.File.WriteAllLines(Environment.GetEnvironmentVariable("HOME") & "/excel.log", args)
     End Sub
 End Module

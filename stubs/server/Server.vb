@@ -1,7 +1,7 @@
 ' Stand-in for the grass data server (http://grass-data.example): answers GET /static/data.csv with
 ' its latest data file, starting from data.csv beside it, and keeps what GET /uploads/grass/<contents>
-' sends (URL escapes, kept in the raw URL, and "NEWLINE" decoded) as the latest. It listens on http://*:PORT/ (PORT is its
-' argument); the program reaches it with http_proxy=http://127.0.0.1:PORT.
+' sends (URL escapes, kept in the raw URL, and "NEWLINE" decoded) as the latest. It listens on
+' http://*:PORT/ (PORT is its argument); the program reaches it with http_proxy=http://127.0.0.1:PORT.
 Module Server
     Sub Main(args As String())
         Dim latest = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data.csv"))
